@@ -202,7 +202,7 @@ Partial Public Class FormMain
     ''' Codes 1 to 5 come from the constants above, 6 to 20 are fixed here, and any other value maps
     ''' to "".
     ''' </summary>
-    Private Function ConvCondName(ByVal condName As Integer) As String
+    Public Function ConvCondName(ByVal condName As Integer) As String
 
         If condName = L上昇率 Then
             Return "L上昇率"

@@ -3,7 +3,7 @@ Imports NDde
 Partial Public Class FormMain
     Inherits Form
 
-    Private Sub FormMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FormMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AddHandler My.Settings.SettingChanging, AddressOf Settings_SettingChanging
 
         If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Then
@@ -12,8 +12,8 @@ Partial Public Class FormMain
             Environment.Exit(0)
         End If
         If Product = "ATLAS-V" Then
-            Dialog登録フォーム.Label8.Text = "購入者様は、お名前とベクターを通してご連絡頂いたメールアドレス、"
-            Dialog登録フォーム.Label10.Text = "   ライセンスキーをご記入の上登録ボタンを押してください。"
+            Dialog登録infotop.Label8.Text = "購入者様は、お名前とベクターを通してご連絡頂いたメールアドレス、"
+            Dialog登録infotop.Label10.Text = "   ライセンスキーをご記入の上登録ボタンを押してください。"
         End If
         If Product = "ATLAS-PU" Then
             Text = "ATLAS ULTIMATE"
@@ -843,7 +843,7 @@ Partial Public Class FormMain
         End If
 
         'サーバータイムをgetする
-        nowdate = DoSocketNTPTime("133.11.204.98")
+        nowdate = DoSocketNTPTime(My.Settings.NtpServer)
         'パソコン時間に戻す
         nowdate = DateTime.Now
         AddHandler ContextMenuStrip1.Opening, AddressOf ContextMenuStrip1_Opening

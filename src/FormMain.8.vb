@@ -474,7 +474,7 @@ LOOPL:
                 Exit Function
             End If
         End If
-        Dim register As Dialog登録フォーム
+        Dim register As Dialog登録infotop
         If Product = "ATLAS-I" Or Product = "ATLAS-PI" Then
             Dim registerInfo As Dialog登録infotop
             registerInfo = Dialog登録infotop
@@ -487,7 +487,7 @@ LOOPL:
             registerInfo = Nothing
             Product = "ATLAS-V"
         Else
-            register = Dialog登録フォーム
+            register = Dialog登録infotop
             register.TextBox1.Text = UserName
             register.TextBox2.Text = MailAddress
             register.Show()

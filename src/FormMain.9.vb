@@ -439,7 +439,7 @@ Partial Public Class FormMain
 
     End Function
 
-    Private Sub FormMain_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub FormMain_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
 
         Me.WindowState = FormWindowState.Normal
         Dialogシグナル履歴.WindowState = FormWindowState.Normal
