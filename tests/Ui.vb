@@ -64,6 +64,11 @@ Friend Module Ui
         End While
     End Sub
 
+    ' A click on a control of a window that a test does not show (PerformClick needs it shown).
+    Public Sub Click(control As Control)
+        control.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(control, {EventArgs.Empty})
+    End Sub
+
     ' The program's default instances, as its own code reaches them.
     Public ReadOnly Property Forms As rakutenRSS.My.MyProject.MyForms
         Get

@@ -109,10 +109,14 @@ Namespace NDde.Client
                 Next
             End SyncLock
             For Each change In changed
-                If synchronizingObject IsNot Nothing AndAlso synchronizingObject.InvokeRequired Then
-                    synchronizingObject.BeginInvoke(New Action(Of String, String)(AddressOf OnAdvise), New Object() {change.Key, change.Value})
-                Else
+                If synchronizingObject Is Nothing Then
                     OnAdvise(change.Key, change.Value)
+                Else
+                    Try
+                        synchronizingObject.BeginInvoke(New Action(Of String, String)(AddressOf OnAdvise), New Object() {change.Key, change.Value})
+                    Catch ex As InvalidOperationException
+                        ' The synchronizing object is gone (a closed window): nobody is left to tell.
+                    End Try
                 End If
             Next
         End Sub

@@ -1,0 +1,43 @@
+' The world a test runs the program in: a fresh FormMain default instance, a DDE server file that
+' stands for the broker's RSS quote server, and the program's folder in My Documents.
+Friend Module World
+    Public ReadOnly Atlas As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "ATLAS")
+    Private serverFile As String
+
+    ' Starts the test with a new FormMain; its fields are set as the start leaves them outside the
+    ' trading session's opening (no web pages asked).
+    Public Function Fresh() As FormMain
+        Directory.CreateDirectory(Atlas)
+        For Each name In {"Allportfolio.txt", "Supervision.txt", "DeleteList.txt"}
+            File.Delete(Path.Combine(Atlas, name))
+        Next
+        Return Ui.Read(Function()
+                           Ui.Forms.FormMain = Nothing
+                           Dim main = Ui.Forms.FormMain
+                           Dim handle = main.Handle
+                           main.TechExec = False
+                           main.NowTime = "10:00:00"
+                           Return main
+                       End Function)
+    End Function
+
+    ' Plays the RSS quote server: each line is topic|item|value.
+    Public Sub Serve(ParamArray values As String())
+        Dim folder = Path.Combine(Path.GetTempPath(), "rss-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        serverFile = Path.Combine(folder, "RSS.txt")
+        Environment.SetEnvironmentVariable("DDE_SERVER_DIR", folder)
+        WriteServer(values)
+    End Sub
+
+    Public Sub WriteServer(ParamArray values As String())
+        File.WriteAllLines(serverFile, values.Select(Function(v) v.Replace("|", vbTab)))
+    End Sub
+
+    ' A watch list file as the program writes it, in the system's code page.
+    Public Function Portfolio(ParamArray lines As String()) As String
+        Dim file = Path.Combine(Atlas, "Allportfolio.txt")
+        IO.File.WriteAllLines(file, lines)
+        Return file
+    End Function
+End Module
