@@ -5,6 +5,8 @@ Public Class StartTests
     Friend Shared Function Start(ParamArray tries As String()) As (Code As Integer, Output As String())
         Dim info As New ProcessStartInfo("mono", """" & GetType(StartTests).Assembly.Location & """ " & String.Join(" ", tries.Select(Function(t) """" & t & """"))) With {
             .UseShellExecute = False, .RedirectStandardOutput = True}
+        ' A first start: no settings stored yet.
+        info.EnvironmentVariables("HOME") = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
         Using child = Process.Start(info)
             Dim output = child.StandardOutput.ReadToEnd()
             Assert.True(child.WaitForExit(60000))

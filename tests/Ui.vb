@@ -69,6 +69,21 @@ Friend Module Ui
         control.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(control, {EventArgs.Empty})
     End Sub
 
+    ' A key pressed in a control of a window that a test does not show.
+    Public Sub Key(control As Control, keyData As Keys)
+        control.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {New KeyEventArgs(keyData)})
+    End Sub
+
+    ' Runs the action once, soon, on the UI thread: inside a modal window that the step opens next.
+    Public Sub Later(action As Action)
+        Dim once As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler once.Tick, Sub()
+                                  once.Stop()
+                                  action()
+                              End Sub
+        once.Start()
+    End Sub
+
     ' The program's default instances, as its own code reaches them.
     Public ReadOnly Property Forms As rakutenRSS.My.MyProject.MyForms
         Get
