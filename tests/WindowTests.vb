@@ -1,0 +1,89 @@
+' Jobs 12, 15, 24, 25 and 26: the windows opened from the menus.
+Public Class WindowTests
+
+    <Fact>
+    Public Sub VersionInformationShowsTheVersion()
+        Dim main = Fresh()
+        Dim shown As String = Nothing
+        Ui.Run(Sub()
+                   Ui.Later(Sub()
+                                shown = Ui.Forms.AboutBox1.LabelVersion.Text
+                                Ui.Forms.AboutBox1.OKButton.PerformClick()
+                            End Sub)
+                   main.バージョン情報ToolStripMenuItem.PerformClick()
+               End Sub)
+        Assert.Equal("バージョン " & GetType(FormMain).Assembly.GetName().Version.ToString(), shown)
+    End Sub
+
+    <Fact>
+    Public Sub UnregisteringRemovesTheStoredRegistration()
+        Dim main = Fresh()
+        SaveSetting("ATLAS", "Certify", "username", "山田太郎")
+        SaveSetting("ATLAS", "Certify", "mailaddress", "yamada@example.jp")
+        Ui.Run(Sub()
+                   main.登録解除ToolStripMenuItem.PerformClick()
+                   Ui.Forms.Dialog登録解除.OK_Button.PerformClick()
+               End Sub)
+        Assert.Equal("", GetSetting("ATLAS", "Certify", "username", ""))
+        Assert.Equal("", GetSetting("ATLAS", "Certify", "mailaddress", ""))
+    End Sub
+
+    <Fact>
+    Public Sub PriceInformationNamesARegisteredStock()
+        Dim main = Fresh()
+        Dim list = Portfolio("7203.T ,トヨタ自動車")
+        Dim name As String = Nothing
+        Dim messages = Ui.Run(Sub()
+                                  main.nStockMax = main.Read_Portfolio(list)
+                                  main.銘柄情報ToolStripMenuItem.PerformClick()
+                                  Ui.Forms.Dialog価格情報.TextBox1.Text = "7203"
+                                  Ui.Key(Ui.Forms.Dialog価格情報.TextBox1, Keys.Enter)
+                                  name = Ui.Forms.Dialog価格情報.LabelName.Text
+                                  Ui.Forms.Dialog価格情報.TextBox1.Text = "9999"
+                                  Ui.Key(Ui.Forms.Dialog価格情報.TextBox1, Keys.Enter)
+                              End Sub)
+        Assert.Equal("トヨタ自動車", name)
+        Assert.Equal({"指定銘柄はありません。"}, messages)
+    End Sub
+
+    <Fact>
+    Public Sub ImportAddsTheFileStocksAfterTheLoadedOnes()
+        Dim main = Fresh()
+        Dim list = Portfolio("7203.T ,トヨタ自動車")
+        Dim import = Path.Combine(Atlas, "import.txt")
+        File.WriteAllLines(import, {"6758.T ,ソニー", "9984.T ,ソフトバンク"})
+        Dim messages = Ui.Run(Sub()
+                                  main.nStockMax = main.Read_Portfolio(list)
+                                  Ui.Later(Sub()
+                                               Ui.Forms.Dialogインポート.TextBox1.Text = Path.Combine(Atlas, "missing.txt")
+                                               Ui.Forms.Dialogインポート.OK_Button.PerformClick()
+                                               Ui.Forms.Dialogインポート.TextBox1.Text = import
+                                               Ui.Forms.Dialogインポート.OK_Button.PerformClick()
+                                           End Sub)
+                                  main.CSVToolStripMenuItem.PerformClick()
+                              End Sub)
+        Assert.Equal(2, messages.Count)
+        Assert.Equal("ファイルが見つかりません。", messages(1))
+        Assert.Equal(3, main.nStockMax)
+        Assert.Equal("3", main.LabelNStock.Text)
+        Assert.Equal("ソフトバンク", main.Data2(3).name)
+    End Sub
+
+    <Fact>
+    Public Sub OneStocksSignalHistoryListsItsRows()
+        Dim main = Fresh()
+        Dim list = Portfolio("7203.T ,トヨタ自動車", "6758.T ,ソニー")
+        Dim rows = Ui.Read(Function()
+                               main.nStockMax = main.Read_Portfolio(list)
+                               main.List_Header()
+                               main.ListViewItemAdd("急騰", "red", 4, 1)
+                               main.ListViewItemAdd("急騰", "red", 4, 2)
+                               main.ListViewItemAdd("急落", "blue", 4, 1)
+                               main.ContextSelected = "7203"
+                               main.個別シグナル履歴ToolStripMenuItem.PerformClick()
+                               Return Ui.Forms.Dialog個別シグナル履歴.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray()
+                           End Function)
+        Assert.Equal({"急落", "急騰"}, rows)
+        Assert.Equal("7203 トヨタ自動車", Ui.Read(Function() Ui.Forms.Dialog個別シグナル履歴.Label1.Text))
+    End Sub
+End Class
