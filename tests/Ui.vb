@@ -74,6 +74,11 @@ Friend Module Ui
         control.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {New KeyEventArgs(keyData)})
     End Sub
 
+    ' A left click at x in a control of the window, where the cursor stands.
+    Public Sub MouseClick(control As Control, x As Integer)
+        control.GetType().GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {New MouseEventArgs(MouseButtons.Left, 1, x, 10, 0)})
+    End Sub
+
     ' Runs the action once, soon, on the UI thread: inside a modal window that the step opens next.
     Public Sub Later(action As Action)
         Dim once As New Windows.Forms.Timer With {.Interval = 200}
