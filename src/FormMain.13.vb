@@ -459,7 +459,7 @@ Partial Public Class FormMain
         Dim dayOfWeek As String = WeekdayName(Weekday(Now, FirstDayOfWeek.Sunday), False, FirstDayOfWeek.System)
 
         vola = 0
-        url = "https://stocks.finance.yahoo.co.jp/stocks/history/?code=" & code
+        url = My.Settings.FinanceSite & "/stocks/history/?code=" & code
         Try
             hins = System.Net.WebRequest.Create(url)
             ans = hins.GetResponse

@@ -450,7 +450,7 @@ Label20:
         Dim objRegex As Regex
         Dim m As Match
         Dim returnstr As String
-        Dim url As String = "https://stocks.finance.yahoo.co.jp/stocks/detail/?code=" & code
+        Dim url As String = My.Settings.FinanceSite & "/stocks/detail/?code=" & code
         Try
             Res = System.Net.WebRequest.Create(url).GetResponse
             strm = Res.GetResponseStream
@@ -481,7 +481,7 @@ Label20:
         Dim objRegex As Regex
         Dim m As Match
         Dim returnstr As String
-        Dim url As String = "https://stocks.finance.yahoo.co.jp/stocks/detail/?code=" & code
+        Dim url As String = My.Settings.FinanceSite & "/stocks/detail/?code=" & code
         Try
             Res = System.Net.WebRequest.Create(url).GetResponse
             strm = Res.GetResponseStream

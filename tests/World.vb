@@ -34,6 +34,26 @@ Friend Module World
         File.WriteAllLines(serverFile, values.Select(Function(v) v.Replace("|", vbTab)))
     End Sub
 
+    ' Starts the web stand-in on a free loopback port, with daily prices for the codes given
+    ' (code|date,open,high,low,close,volume;...), and points the program's settings at it.
+    Public Function StartSites(ParamArray prices As String()) As Process
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        For Each stock In prices
+            File.WriteAllLines(Path.Combine(folder, stock.Split("|"c)(0) & ".csv"), stock.Split("|"c)(1).Split(";"c))
+        Next
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+        Dim server = Process.Start(New ProcessStartInfo("mono", $"Sites.exe {port} ""{folder}""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        server.StandardOutput.ReadLine()
+        Dim address = $"http://127.0.0.1:{port}"
+        rakutenRSS.My.MySettings.Default("FinanceSite") = address
+        rakutenRSS.My.MySettings.Default("ServerURL") = address & "/license"
+        rakutenRSS.My.MySettings.Default("ServerURLtry") = address & "/trial"
+        Return server
+    End Function
+
     ' A watch list file as the program writes it, in the system's code page.
     Public Function Portfolio(ParamArray lines As String()) As String
         Dim file = Path.Combine(Atlas, "Allportfolio.txt")

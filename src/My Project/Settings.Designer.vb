@@ -90,6 +90,12 @@ Namespace My
                 Return CType(Me("ServerURLtry"), String)
             End Get
         End Property
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://stocks.finance.yahoo.co.jp")>
+        Public ReadOnly Property FinanceSite() As String
+            Get
+                Return CType(Me("FinanceSite"), String)
+            End Get
+        End Property
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
