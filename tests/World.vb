@@ -13,6 +13,8 @@ Friend Module World
         Next
         Return Ui.Read(Function()
                            Ui.Forms.FormMain = Nothing
+                           Ui.Forms.Dialogシグナル履歴 = Nothing
+                           Ui.Forms.Dialogポップアップ = Nothing
                            Dim main = Ui.Forms.FormMain
                            Dim handle = main.Handle
                            main.TechExec = False
