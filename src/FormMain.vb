@@ -105,6 +105,8 @@ Partial Class FormMain
         list = New List(Of NDde.Client.DdeClient)
         md5 = New System.Security.Cryptography.MD5CryptoServiceProvider()
         Interval = 4000
+        ' The lists start sorted by 値動き (score), the column RedrawList splits into buy and sell.
+        SortClass = 10
         Product = "ATLAS-PU"
         Trial = False
         TechExec = True

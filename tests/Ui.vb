@@ -64,19 +64,19 @@ Friend Module Ui
         End While
     End Sub
 
-    ' A click on a control of a window that a test does not show (PerformClick needs it shown).
-    Public Sub Click(control As Control)
-        control.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(control, {EventArgs.Empty})
+    ' Raises an event of a control or component the way the user's action does (OnClick, OnKeyDown,
+    ' OnTick...), also on a window that a test does not show, where PerformClick does nothing.
+    Public Sub Fire(target As Object, method As String, e As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
     End Sub
 
-    ' A key pressed in a control of a window that a test does not show.
-    Public Sub Key(control As Control, keyData As Keys)
-        control.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {New KeyEventArgs(keyData)})
+    Public Sub Click(control As Control)
+        Fire(control, "OnClick", EventArgs.Empty)
     End Sub
 
     ' A left click at x in a control of the window, where the cursor stands.
     Public Sub MouseClick(control As Control, x As Integer)
-        control.GetType().GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {New MouseEventArgs(MouseButtons.Left, 1, x, 10, 0)})
+        Fire(control, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, x, 10, 0))
     End Sub
 
     ' Runs the action once, soon, on the UI thread: inside a modal window that the step opens next.

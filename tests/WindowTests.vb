@@ -37,10 +37,10 @@ Public Class WindowTests
                                   main.nStockMax = main.Read_Portfolio(list)
                                   main.銘柄情報ToolStripMenuItem.PerformClick()
                                   Ui.Forms.Dialog価格情報.TextBox1.Text = "7203"
-                                  Ui.Key(Ui.Forms.Dialog価格情報.TextBox1, Keys.Enter)
+                                  Ui.Fire(Ui.Forms.Dialog価格情報.TextBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                                   name = Ui.Forms.Dialog価格情報.LabelName.Text
                                   Ui.Forms.Dialog価格情報.TextBox1.Text = "9999"
-                                  Ui.Key(Ui.Forms.Dialog価格情報.TextBox1, Keys.Enter)
+                                  Ui.Fire(Ui.Forms.Dialog価格情報.TextBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                               End Sub)
         Assert.Equal("トヨタ自動車", name)
         Assert.Equal({"指定銘柄はありません。"}, messages)
