@@ -75,4 +75,30 @@ Public Class MonitorTests
         Assert.Equal(2, main.time)
         Assert.Equal(1000, main.Data(1, 2).price)
     End Sub
+
+    <Fact>
+    Public Sub ASignalPlaysItsSoundAndWritesItsFile()
+        Dim folder = Path.Combine(Atlas, "シグナルデータ")
+        Directory.CreateDirectory(folder)
+        For Each old In Directory.GetFiles(folder)
+            File.Delete(old)
+        Next
+        Dim main = Watch("09:29:56")
+        Ui.Run(Sub()
+                   main.SignalWrite = True
+                   main.SoundCheck = True
+               End Sub)
+        Tick(main)
+        Quote(1020, 1020)
+        Tick(main)
+        Dim files = Directory.GetFiles(folder)
+        Assert.Single(files)
+        Dim text = File.ReadAllText(files(0), System.Text.Encoding.Default)
+        Assert.Contains("【シグナル名】 ①上昇", text)
+        Assert.Contains("【銘柄コード・銘柄名】 7203 トヨタ自動車", text)
+        ' The sound is notify.wav from the program's folder, where a placeholder ships.
+        Dim sound = CStr(GetType(FormMain).GetField("SoundFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main))
+        Assert.Equal(Application.StartupPath & "\notify.wav", sound)
+        Assert.True(File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "notify.wav")))
+    End Sub
 End Class
