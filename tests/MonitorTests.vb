@@ -6,7 +6,8 @@ Public Class MonitorTests
                 "7203.T|銘柄名称|トヨタ自動車", $"7203.T|現在値|{toyota}", "7203.T|出来高|100000", $"7203.T|最良買気配値|{toyotaBid}",
                 $"7203.T|最良売気配値|{toyota + 1}", "7203.T|最良買気配数量１|3000", "7203.T|最良売気配数量１|1000",
                 "6758.T|銘柄名称|ソニー", "6758.T|現在値|2000", "6758.T|出来高|50000", "6758.T|最良買気配値|1999",
-                "6758.T|最良売気配値|2000", "6758.T|最良買気配数量１|500", "6758.T|最良売気配数量１|1500"}
+                "6758.T|最良売気配値|2000", "6758.T|最良買気配数量１|500", "6758.T|最良売気配数量１|1500",
+                "7203.T|市場部名称|東証プライム", "7203.T|単位株数|100", "7203.T|最良買気配値１|999", "7203.T|最良売気配値１|1001"}
     End Function
 
     ' Two stocks loaded and advised, with the settings FormMain_Load gives a first start.
@@ -42,7 +43,7 @@ Public Class MonitorTests
         Ui.Pump(1500)
     End Sub
 
-    Private Shared Function Rows(list As ListView, column As Integer) As String()
+    Friend Shared Function Rows(list As ListView, column As Integer) As String()
         Return Ui.Read(Function() list.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(column).Text).ToArray())
     End Function
 
