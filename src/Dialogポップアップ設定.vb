@@ -27,7 +27,7 @@ Public Class Dialogポップアップ設定
         Dim names As String() = {"TextBox" & box & n, "CheckBox" & box & n,
             "ComboBox" & box & (3 * n - 2), "ComboBox" & box & (3 * n - 1), "ComboBox" & box & (3 * n),
             "NumericUpDown" & box & (3 * n - 2), "NumericUpDown" & box & (3 * n - 1), "NumericUpDown" & box & (3 * n)}
-        Return names.Select(Function(name) Controls.Find(name, True)(0)).ToArray()
+        Return names.Select(AddressOf Find).ToArray()
     End Function
 
     ' The number whose name ConvCondName gives; 0 for the empty entry.
@@ -85,8 +85,8 @@ Public Class Dialogポップアップ設定
 
             If technical Then
                 For n = 1 To 4
-                    SaveMA("MA" & n, .MaTable(n), Controls.Find("CheckBox" & (11 + n), True)(0), Controls.Find("TextBox" & (11 + n), True)(0), Controls.Find("NumericUpDown" & (31 + n), True)(0), Controls.Find("NumericUpDown" & (41 + n), True)(0), Controls.Find("ComboBox" & (31 + n), True)(0))
-                    SaveMA("MAZ" & n, .MaZTable(n), Controls.Find("CheckBox" & (15 + n), True)(0), Controls.Find("TextBox" & (15 + n), True)(0), Controls.Find("NumericUpDown" & (35 + n), True)(0), Controls.Find("NumericUpDown" & (45 + n), True)(0), Controls.Find("ComboBox" & (35 + n), True)(0))
+                    SaveMA("MA" & n, .MaTable(n), 11 + n)
+                    SaveMA("MAZ" & n, .MaZTable(n), 15 + n)
                 Next
                 .PriceType = If(RadioButton5.Checked, 1, 0)
                 SaveSetting("ATLAS", "MAZ", "priceType", .PriceType)
@@ -135,12 +135,12 @@ Public Class Dialogポップアップ設定
                 SaveSetting("ATLAS", "MAHON", "5B", .MA5BHon)
 
                 For n = 0 To 3
-                    .VolumeEnable(n) = CType(Controls.Find("CheckBoxD" & n, True)(0), CheckBox).Checked
-                    .VolumeName(n) = Controls.Find("TextBoxD" & n, True)(0).Text
+                    .VolumeEnable(n) = CType(Find("CheckBoxD" & n), CheckBox).Checked
+                    .VolumeName(n) = Find("TextBoxD" & n).Text
                     SaveSetting("ATLAS", "VOLUME", "VolumeEnable" & n, .VolumeEnable(n))
                     SaveSetting("ATLAS", "VOLUME", "VolumeName" & n, .VolumeName(n))
                     If n > 0 Then
-                        .VolumeTimes(n) = CType(Controls.Find("NumericUpDownD" & n, True)(0), NumericUpDown).Value
+                        .VolumeTimes(n) = CType(Find("NumericUpDownD" & n), NumericUpDown).Value
                         SaveSetting("ATLAS", "VOLUME", "VolumeTimes" & n, .VolumeTimes(n))
                     End If
                 Next
@@ -156,18 +156,23 @@ Public Class Dialogポップアップ設定
         Me.Close()
     End Sub
 
-    Private Sub SaveMA(section As String, ByRef table As FormMain.MA, check As CheckBox, name As TextBox, gap As NumericUpDown, change As NumericUpDown, changeType As ComboBox)
-        table.enable = check.Checked
-        table.signalName = name.Text
-        table.maGapRate = gap.Value
-        table.changeRage = change.Value
-        table.changeType = changeType.Text
+    ' An MA row: CheckBox and TextBox c, ComboBox and NumericUpDown c + 20 (the gap), NumericUpDown c + 30 (the change).
+    Private Sub SaveMA(section As String, ByRef table As FormMain.MA, c As Integer)
+        table.enable = CType(Find("CheckBox" & c), CheckBox).Checked
+        table.signalName = Find("TextBox" & c).Text
+        table.maGapRate = CType(Find("NumericUpDown" & (c + 20)), NumericUpDown).Value
+        table.changeRage = CType(Find("NumericUpDown" & (c + 30)), NumericUpDown).Value
+        table.changeType = Find("ComboBox" & (c + 20)).Text
         SaveSetting("ATLAS", section, "enable", table.enable)
         SaveSetting("ATLAS", section, "name", table.signalName)
         SaveSetting("ATLAS", section, "maGapRate", table.maGapRate)
         SaveSetting("ATLAS", section, "changeRage", table.changeRage)
         SaveSetting("ATLAS", section, "changeType", table.changeType)
     End Sub
+
+    Private Function Find(name As String) As Control
+        Return Controls.Find(name, True)(0)
+    End Function
 
     Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
