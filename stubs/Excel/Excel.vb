@@ -76,6 +76,7 @@ Namespace Microsoft.Office.Interop.Excel
 
     Public Class Workbook
         Private path As String
+        Private csv As Boolean
         Private ReadOnly sheet As New Worksheet
 
         Friend Sub New(path As String)
@@ -102,13 +103,16 @@ Namespace Microsoft.Office.Interop.Excel
         ' Format 6 is CSV in the system's code page (Shift-JIS here); the workbook then stands in that file.
         Public Sub SaveAs(fileName As String, format As Integer)
             path = fileName
+            csv = (format = 6)
             Save()
         End Sub
 
         Public Sub Save()
-            Dim separator = If(path.EndsWith(".csv", StringComparison.OrdinalIgnoreCase), ",", ControlChars.Tab)
-            Dim code = If(separator = ",", Encoding.GetEncoding("Shift_JIS"), Encoding.UTF8)
-            File.WriteAllLines(path, sheet.Rows(separator), code)
+            If csv Then
+                File.WriteAllLines(path, sheet.Rows(","), Encoding.GetEncoding("Shift_JIS"))
+            Else
+                File.WriteAllLines(path, sheet.Rows(ControlChars.Tab), Encoding.UTF8)
+            End If
         End Sub
 
         Public Sub Close()
