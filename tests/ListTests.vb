@@ -60,9 +60,10 @@ Public Class ListTests
         Assert.Equal({"7203", "6758"}, Rows(main.ListView1, 2))
         Assert.Equal({"6758", "7203"}, Rows(main.ListView2, 2))
         ' Column 1 only turns marked-first off and on.
-        Dim before = Ui.Read(Function() CBool(GetType(FormMain).GetField("SortMark", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main)))
+        Dim sortMark = Function() Ui.Read(Function() CBool(GetType(FormMain).GetField("SortMark", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main)))
+        Dim before = sortMark()
         Ui.Run(Sub() Ui.Fire(main.ListView1, "OnColumnClick", New ColumnClickEventArgs(1)))
-        Assert.NotEqual(before, Ui.Read(Function() CBool(GetType(FormMain).GetField("SortMark", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main))))
+        Assert.NotEqual(before, sortMark())
     End Sub
 
     <Fact>
