@@ -144,9 +144,9 @@ Public Class Dialogシグナル履歴
                 Dim str As String
                 ' Source columns 2 and 3 are skipped, so source column j lands at index j−2 from j
                 ' = 4 on (e.g. 7 → 5). The colour copies below follow that shift.
-                For j = 1 To 13
+                For j = 1 To 14
                     If j = 2 Or j = 3 Then Continue For '{累積回数}, {要因数}
-                    ' Without TechExec, copying stops at source column 10, so target indices 9–11
+                    ' Without TechExec, copying stops at source column 10, so target indices 9–12
                     ' exist only in the TechExec branch.
                     If FormMain.TechExec = False And j >= 11 Then Continue For
                     str = li.SubItems(j).Text

@@ -75,15 +75,17 @@ Public Class WindowTests
         Dim list = Portfolio("7203.T ,トヨタ自動車", "6758.T ,ソニー")
         Dim rows = Ui.Read(Function()
                                main.nStockMax = main.Read_Portfolio(list)
+                               main.TechExec = True
+                               main.Data2(1).STC_D = 80.5
                                main.List_Header()
                                main.ListViewItemAdd("急騰", "red", 4, 1)
                                main.ListViewItemAdd("急騰", "red", 4, 2)
                                main.ListViewItemAdd("急落", "blue", 4, 1)
                                main.ContextSelected = "7203"
                                main.個別シグナル履歴ToolStripMenuItem.PerformClick()
-                               Return Ui.Forms.Dialog個別シグナル履歴.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray()
+                               Return Ui.Forms.Dialog個別シグナル履歴.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text & " " & i.SubItems(12).Text).ToArray()
                            End Function)
-        Assert.Equal({"急落", "急騰"}, rows)
+        Assert.Equal({"急落 80.5", "急騰 80.5"}, rows)
         Assert.Equal("7203 トヨタ自動車", Ui.Read(Function() Ui.Forms.Dialog個別シグナル履歴.Label1.Text))
     End Sub
 End Class
