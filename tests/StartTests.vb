@@ -29,4 +29,19 @@ Public Class StartTests
                       "ライセンスキーが間違っています。", "ライセンスキーをお確かめの上再度ご登録お願いします。"}, run.Output)
     End Sub
 
+    ' The start asks the time server of the NtpServer setting (its stand-in here) and reads the answer,
+    ' which the program turns from UTC into Japan's time.
+    <Fact>
+    Public Sub TheTimeServerGivesTheDateAndTime()
+        Using server = Process.Start(New ProcessStartInfo("mono", "Ntp.exe") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Try
+                server.StandardOutput.ReadLine()
+                Dim main = Fresh()
+                Dim time = Ui.Read(Function() main.DoSocketNTPTime(rakutenRSS.My.MySettings.Default.NtpServer))
+                Assert.InRange(time, Date.UtcNow.AddHours(9).AddMinutes(-1), Date.UtcNow.AddHours(9).AddMinutes(1))
+            Finally
+                server.Kill()
+            End Try
+        End Using
+    End Sub
 End Class

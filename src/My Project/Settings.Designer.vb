@@ -70,7 +70,7 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("133.11.204.98")>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")>
         Public ReadOnly Property NtpServer() As String
             Get
                 Return CType(Me("NtpServer"), String)
@@ -90,7 +90,7 @@ Namespace My
                 Return CType(Me("ServerURLtry"), String)
             End Get
         End Property
-        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://stocks.finance.yahoo.co.jp")>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8731")>
         Public ReadOnly Property FinanceSite() As String
             Get
                 Return CType(Me("FinanceSite"), String)
