@@ -269,7 +269,7 @@ Partial Public Class FormMain
 
         Dim today As String = Format(Now, "M/d")
 
-        url = "http://www.stockweather.co.jp/sw2/ipo.aspx"
+        url = My.Settings.IpoSite & "/sw2/ipo.aspx"
         Try
             hins = System.Net.WebRequest.Create(url)
             ans = hins.GetResponse
@@ -278,7 +278,7 @@ Partial Public Class FormMain
             oSR = New System.IO.StreamReader(stReader, System.Text.Encoding.GetEncoding("SHIFT-JIS"))
             ' today uses "M/d" without zero padding, so it must match the page's date cell
             ' exactly. Each ".*\n" consumes one line after the anchored row start.
-            Dim pattern As String = "^<td><a href=""./ipoDetail.aspx\code=(\d{4})&amp;page="">.*\n<td.*\n<td>.*\n<td>.*\n<td>.*\n<td>.*\n<td>" & today & "</td>"
+            Dim pattern As String = "^<td><a href=""./ipoDetail.aspx\?code=(\d{4})&amp;page="">.*\n<td.*\n<td>.*\n<td>.*\n<td>.*\n<td>.*\n<td>" & today & "</td>"
             Dim r As Regex = New Regex(pattern, RegexOptions.Multiline)
             Dim Rs As String = oSR.ReadToEnd
             Dim m As Match

@@ -802,6 +802,7 @@ Partial Public Class FormMain
 
         fpath = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\ATLAS"
         fname = fpath + "\Allportfolio.txt"
+        If RegIPO Then SetIPO()
         nowdate = DateTime.Now
         sWork = nowdate.TimeOfDay
         NowTime = Strings.Left(sWork.ToString, 8)

@@ -1,4 +1,6 @@
-' The licence server and the finance pages, through the web stand-in.
+Imports System.Reflection
+
+' The licence server, the finance pages and the IPO listing (job 32), through the web stand-in.
 Public Class WebTests
 
     <Fact>
@@ -34,6 +36,26 @@ Public Class WebTests
                 Assert.Equal(600000.0F, stock.volumeAVE)
                 Assert.Equal(1000, stock.zenjtsu)
                 Assert.Equal({"1010", ""}, Ui.Read(Function() {main.Get_price(7203), main.Get_price(6758)}))
+            Finally
+                server.Kill()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OnlyTodaysIposJoinTheWatchList()
+        Using server = StartSites($"ipo|1234,{Date.Today:yyyy-MM-dd};5678,{Date.Today.AddDays(1):yyyy-MM-dd}")
+            Dim main = Fresh()
+            Serve("1234.T|銘柄名称|新規上場")
+            Try
+                Dim list = Portfolio("7203.T ,トヨタ自動車")
+                Dim messages = Ui.Run(Sub() GetType(FormMain).GetMethod("SetIPO", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, Nothing))
+                Assert.Equal({"本日上場のIPOを登録しました：1234"}, messages)
+                Assert.Equal({"7203.T ,トヨタ自動車", "1234.I"}, File.ReadAllLines(list))
+                Ui.Run(Sub() main.nStockMax = main.Read_Portfolio(list))
+                Assert.Equal(2, main.nStockMax)
+                Assert.Equal("1234 新規上場", main.Data2(2).codeName)
+                Assert.True(main.Data2(2).ipo)
             Finally
                 server.Kill()
             End Try

@@ -37,7 +37,8 @@ Friend Module World
     End Sub
 
     ' Starts the web stand-in on a free loopback port, with daily prices for the codes given
-    ' (code|date,open,high,low,close,volume;...), and points the program's settings at it.
+    ' (code|date,open,high,low,close,volume;...) or the IPO listings (ipo|code,listing date;...),
+    ' and points the program's settings at it.
     Public Function StartSites(ParamArray prices As String()) As Process
         Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
         For Each stock In prices
@@ -51,6 +52,7 @@ Friend Module World
         server.StandardOutput.ReadLine()
         Dim address = $"http://127.0.0.1:{port}"
         rakutenRSS.My.MySettings.Default("FinanceSite") = address
+        rakutenRSS.My.MySettings.Default("IpoSite") = address
         rakutenRSS.My.MySettings.Default("ServerURL") = address & "/license"
         rakutenRSS.My.MySettings.Default("ServerURLtry") = address & "/trial"
         Return server

@@ -96,6 +96,12 @@ Namespace My
                 Return CType(Me("FinanceSite"), String)
             End Get
         End Property
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8731")>
+        Public ReadOnly Property IpoSite() As String
+            Get
+                Return CType(Me("IpoSite"), String)
+            End Get
+        End Property
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>

@@ -2,7 +2,8 @@
 ' - the licence server (product and trial): it refuses every request, answering INVALID;
 ' - the finance site's detail page (the previous close) and history page (20 days of open, high, low,
 '   close and volume), built from <code>.csv in the data folder: date,open,high,low,close,volume a line,
-'   newest first. A code without data gets a page with nothing to match.
+'   newest first. A code without data gets a page with nothing to match;
+' - the IPO listing page, in Shift_JIS, built from ipo.csv in the data folder: code,listing date a line.
 ' Usage: mono Sites.exe <port> <data folder>
 Module Sites
     Sub Main(args As String())
@@ -12,8 +13,11 @@ Module Sites
         Console.WriteLine("listening on http://127.0.0.1:" & args(0) & "/")
         Do
             Dim context = listener.GetContext()
-            Dim body = Encoding.UTF8.GetBytes(Page(context.Request.Url.AbsolutePath, context.Request.QueryString("code"), args(1)))
-            context.Response.ContentType = "text/html; charset=utf-8"
+            Dim path = context.Request.Url.AbsolutePath
+            Dim ipo = path = "/sw2/ipo.aspx"
+            Dim encoding = If(ipo, Text.Encoding.GetEncoding("shift_jis"), Text.Encoding.UTF8)
+            Dim body = encoding.GetBytes(If(ipo, IpoPage(args(1)), Page(path, context.Request.QueryString("code"), args(1))))
+            context.Response.ContentType = "text/html; charset=" & encoding.WebName
             context.Response.OutputStream.Write(body, 0, body.Length)
             context.Response.Close()
         Loop
@@ -39,5 +43,19 @@ Module Sites
             Next
         End If
         Return html.Append("</body></html>").ToString()
+    End Function
+
+    ' A row a listing: the link to its detail page, five further cells a line each, then the listing
+    ' date as M/d.
+    Private Function IpoPage(folder As String) As String
+        Dim file = IO.Path.Combine(folder, "ipo.csv")
+        Dim listings = If(IO.File.Exists(file), IO.File.ReadAllLines(file).Where(Function(l) l.Trim() <> "").Select(Function(l) l.Split(","c)).ToArray(), {})
+        Dim html As New StringBuilder("<html><body><table>" & vbLf)
+        For Each listing In listings
+            html.Append("<tr>" & vbLf & "<td><a href=""./ipoDetail.aspx?code=" & listing(0) & "&amp;page="">" & listing(0) & "</a></td>" & vbLf)
+            html.Append(String.Concat(Enumerable.Repeat("<td></td>" & vbLf, 5)))
+            html.Append("<td>" & Date.Parse(listing(1)).ToString("M/d", Globalization.CultureInfo.InvariantCulture) & "</td>" & vbLf & "</tr>" & vbLf)
+        Next
+        Return html.Append("</table></body></html>").ToString()
     End Function
 End Module
