@@ -238,7 +238,7 @@ Partial Public Class FormMain
 
         'SmtpClientオブジェクトを作成する
         Dim sc As SmtpClient = New SmtpClient()
-        sc.Host = "smtp.gmail.com"
+        sc.Host = My.Settings.SmtpServer
         sc.Port = 587
         sc.DeliveryMethod = SmtpDeliveryMethod.Network
         sc.Credentials = New System.Net.NetworkCredential("notice@sender.example", "YOUR_SMTP_PASSWORD")
@@ -339,7 +339,7 @@ Partial Public Class FormMain
 
         'SmtpClientオブジェクトを作成する
         Dim sc As SmtpClient = New SmtpClient()
-        sc.Host = "smtp.gmail.com"
+        sc.Host = My.Settings.SmtpServer
         sc.Port = 587
         sc.EnableSsl = True
         sc.DeliveryMethod = SmtpDeliveryMethod.Network
@@ -372,7 +372,7 @@ Partial Public Class FormMain
 
         'SmtpClientオブジェクトを作成する
         Dim sc As SmtpClient = New SmtpClient()
-        sc.Host = "smtp.gmail.com"
+        sc.Host = My.Settings.SmtpServer
         sc.Port = 587
         sc.EnableSsl = True
         sc.DeliveryMethod = SmtpDeliveryMethod.Network

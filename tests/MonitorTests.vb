@@ -78,7 +78,7 @@ Public Class MonitorTests
     End Sub
 
     <Fact>
-    Public Sub ASignalPlaysItsSoundAndWritesItsFile()
+    Public Sub ASignalPlaysItsSoundMailsAndWritesItsFile()
         Dim folder = Path.Combine(Atlas, "シグナルデータ")
         Directory.CreateDirectory(folder)
         For Each old In Directory.GetFiles(folder)
@@ -88,10 +88,21 @@ Public Class MonitorTests
         Ui.Run(Sub()
                    main.SignalWrite = True
                    main.SoundCheck = True
+                   main.AlertNotify = True
+                   main.AlertAddress = "trader@example.jp"
                End Sub)
         Tick(main)
-        Quote(1020, 1020)
-        Tick(main)
+        Using server = StartSmtp()
+            Try
+                Quote(1020, 1020)
+                Tick(main)
+            Finally
+                server.Kill()
+            End Try
+        End Using
+        Dim mail = Assert.Single(Mails())
+        Assert.Equal("ATLAS通知: ①上昇 7203 トヨタ自動車", mail.Subject)
+        Assert.Equal("trader@example.jp", mail.To.ToString())
         Dim files = Directory.GetFiles(folder)
         Assert.Single(files)
         Dim text = File.ReadAllText(files(0), System.Text.Encoding.Default)

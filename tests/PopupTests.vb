@@ -9,6 +9,8 @@ Public Class PopupTests
         Tick(main)
         Ui.Run(Sub()
                    main.Data2(1).zenjtsu = 1000
+                   main.AlertNotify = True
+                   main.AlertAddress = "trader@example.jp"
                    main.ContextSelected = "7203"
                    main.アラート設定ToolStripMenuItem.PerformClick()
                    With Ui.Forms.Dialogアラート設定
@@ -18,9 +20,16 @@ Public Class PopupTests
                    End With
                End Sub)
         Assert.Equal({1010, 0, 0}, {main.Data2(1).ALARMU, main.Data2(1).ALARMD, main.Data2(1).chase})
-        Quote(1012, 1011)
-        Tick(main)
+        Using server = StartSmtp()
+            Try
+                Quote(1012, 1011)
+                Tick(main)
+            Finally
+                server.Kill()
+            End Try
+        End Using
         Assert.Contains("1010以上", Rows(Ui.Read(Function() Ui.Forms.Dialogシグナル履歴.ListView1), 1))
+        Assert.Equal("ATLAS通知: 株価 1010以上 7203 トヨタ自動車", Assert.Single(Mails()).Subject)
         Assert.Contains("♪↑", Rows(Ui.Read(Function() Ui.Forms.Dialogポップアップ.ListView3), 1))
         ' A chase sets both alarms around the price, so many ticks either side.
         Ui.Run(Sub()

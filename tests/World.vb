@@ -58,6 +58,21 @@ Friend Module World
         Return server
     End Function
 
+    ' Starts the mail stand-in with the certificate that .ci/run makes and trusts (SMTP_CERTIFICATE);
+    ' Mails reads what it received.
+    Private mailFolder As String
+
+    Public Function StartSmtp() As Process
+        mailFolder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        Dim server = Process.Start(New ProcessStartInfo("mono", $"Smtp.exe ""{mailFolder}"" ""{Environment.GetEnvironmentVariable("SMTP_CERTIFICATE")}""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        server.StandardOutput.ReadLine()
+        Return server
+    End Function
+
+    Public Function Mails() As MimeKit.MimeMessage()
+        Return Directory.GetFiles(mailFolder).OrderBy(Function(f) f).Select(Function(f) MimeKit.MimeMessage.Load(f)).ToArray()
+    End Function
+
     ' A watch list file as the program writes it, in the system's code page.
     Public Function Portfolio(ParamArray lines As String()) As String
         Dim file = Path.Combine(Atlas, "Allportfolio.txt")

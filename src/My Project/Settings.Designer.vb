@@ -102,6 +102,12 @@ Namespace My
                 Return CType(Me("IpoSite"), String)
             End Get
         End Property
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("localhost")>
+        Public ReadOnly Property SmtpServer() As String
+            Get
+                Return CType(Me("SmtpServer"), String)
+            End Get
+        End Property
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
