@@ -33,9 +33,8 @@ Public Class StartTests
     ' which the program turns from UTC into Japan's time.
     <Fact>
     Public Sub TheTimeServerGivesTheDateAndTime()
-        Using server = Process.Start(New ProcessStartInfo("mono", "Ntp.exe") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Using server = Launch("Ntp.exe")
             Try
-                server.StandardOutput.ReadLine()
                 Dim main = Fresh()
                 Dim time = Ui.Read(Function() main.DoSocketNTPTime(rakutenRSS.My.MySettings.Default.NtpServer))
                 Assert.InRange(time, Date.UtcNow.AddHours(9).AddMinutes(-1), Date.UtcNow.AddHours(9).AddMinutes(1))

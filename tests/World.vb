@@ -36,6 +36,13 @@ Friend Module World
         File.WriteAllLines(serverFile, values.Select(Function(v) v.Replace("|", vbTab)))
     End Sub
 
+    ' Starts a stand-in (mono <arguments>) and waits for the line that says it listens.
+    Public Function Launch(arguments As String) As Process
+        Dim server = Process.Start(New ProcessStartInfo("mono", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        server.StandardOutput.ReadLine()
+        Return server
+    End Function
+
     ' Starts the web stand-in on a free loopback port, with daily prices for the codes given
     ' (code|date,open,high,low,close,volume;...) or the IPO listings (ipo|code,listing date;...),
     ' and points the program's settings at it.
@@ -48,8 +55,7 @@ Friend Module World
         probe.Start()
         Dim port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
         probe.Stop()
-        Dim server = Process.Start(New ProcessStartInfo("mono", $"Sites.exe {port} ""{folder}""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        server.StandardOutput.ReadLine()
+        Dim server = Launch($"Sites.exe {port} ""{folder}""")
         Dim address = $"http://127.0.0.1:{port}"
         rakutenRSS.My.MySettings.Default("FinanceSite") = address
         rakutenRSS.My.MySettings.Default("IpoSite") = address
@@ -64,9 +70,7 @@ Friend Module World
 
     Public Function StartSmtp() As Process
         mailFolder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
-        Dim server = Process.Start(New ProcessStartInfo("mono", $"Smtp.exe ""{mailFolder}"" ""{Environment.GetEnvironmentVariable("SMTP_CERTIFICATE")}""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        server.StandardOutput.ReadLine()
-        Return server
+        Return Launch($"Smtp.exe ""{mailFolder}"" ""{Environment.GetEnvironmentVariable("SMTP_CERTIFICATE")}""")
     End Function
 
     Public Function Mails() As MimeKit.MimeMessage()
