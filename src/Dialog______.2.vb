@@ -48,17 +48,18 @@ Public Class Dialogクイック注文
                     LabelDownBound.Text = "-"
                 Else
                     ' The upper bound is rounded up to the tick grid of the bound itself. For
-                    ' example, 1303 with a tick of 5 gives 1303 \ 5 * 5 + 5 = 1305. The lower
+                    ' example, 1303 with a tick of 5 gives (1303 \ 5) * 5 + 5 = 1305. The lower
                     ' bound is shown without rounding.
                     UpBoundV = Zenjitsu + .PriceRange(Zenjitsu)
                     Tick = .PriceTick(UpBoundV)
                     If UpBoundV Mod Tick <> 0 Then
-                        UpBoundV = UpBoundV \ Tick * Tick + Tick
+                        UpBoundV = (UpBoundV \ Tick) * Tick + Tick
                     End If
                     LabelUpBound.Text = UpBoundV
                     DownBoundV = Zenjitsu - .PriceRange(Zenjitsu)
                     LabelDownBound.Text = DownBoundV
                 End If
+                Premium_Check(num)
                 '信用
                 If Not FormMain.TaishakuON Then
                     RBtaisyaku.Checked = False
@@ -179,7 +180,7 @@ Public Class Dialogクイック注文
             Dim f As Single = Format(kehaiV, "#.0")
             'データは整数(最後の小数点以下は0.0)なら、小数点以下は０にする。
             If CSng(Strings.Right(kehaiV, 1)) = 0 Then
-                f = Format(kehaiV, "#")
+                f = Format(kehaiV, "0")
             End If
             w = f
         End If
@@ -192,7 +193,7 @@ Public Class Dialogクイック注文
         ' This rounds to the nearest unit only when Tanni is 100 or 1000; any other unit is
         ' rounded down. For example, with a unit of 100, 260 gives 300, 240 gives 200 and 30 gives
         ' 100.
-        w = num \ Tanni * Tanni
+        w = (num \ Tanni) * Tanni
         Dim r As Single
         r = num Mod Tanni
         If Tanni = 1000 Then
@@ -360,7 +361,7 @@ Public Class Dialogクイック注文
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         Dim i% = TextBoxNumber.Text
         ' The quantity never steps below one unit, and a quantity of 0 is left as it is.
-        If i = Tanni Or i = 0 Then
+        If i - Tanni < Tanni Then
         Else
             TextBoxNumber.Text = TextBoxNumber.Text - Tanni
         End If
@@ -415,7 +416,7 @@ Public Class Dialogクイック注文
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim Code As String
         Dim num As Integer
-        Dim kehaiV As Single
+        Dim kehaiV As String
 
         With FormMain
             Code = TextBoxCode.Text + ".T"

@@ -130,7 +130,7 @@ Partial Class Dialogポップアップ
         Me.Location = My.MySettings.Default.PopLocation
         Me.MaximizeBox = False
         Me.Name = "Dialogポップアップ"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "ポップアップシグナル"
         Me.TopMost = True
         Me.ContextMenuStrip1.ResumeLayout(False)

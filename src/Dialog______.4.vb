@@ -33,8 +33,9 @@ Public Class Dialogポップアップ
 
     Private Sub ListView_SelectedIndexChanged(ByVal sender As Object, ByVal e As MouseEventArgs) Handles ListView3.MouseClick
         Dim str As String = ""
-        ' Only for ATLAS-P products with a selected row; column 2 holds the code, saved in
-        ' ContextSelected for the context menu.
+        ' Column 2 of the selected row holds the code, saved in ContextSelected for the context
+        ' menu; the actions by position are only for ATLAS-P products.
+        If 0 < ListView3.SelectedItems.Count Then FormMain.ContextSelected = ListView3.SelectedItems(0).SubItems(2).Text
         If InStr(FormMain.Product, "ATLAS-P") <> 0 And 0 < ListView3.SelectedItems.Count Then
             str = ListView3.SelectedItems(0).SubItems(2).Text
             FormMain.ContextSelected = str

@@ -75,6 +75,7 @@ Public Class Form2
     Public Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         GetSellList()
+        GetPremiumList()
         Dim str As String
         str = "https://www.deal.matsui.co.jp/ITS/login/MemberLogin.jsp"
         WebBrowser1.Navigate(str)
@@ -351,7 +352,7 @@ Public Class Form2
 
         source = WebBrowser1.Document.Window.Frames(2).Document.Body.OuterHtml
         Dim pattern As String
-        pattern = "<FONT color=#211799><B>.*</B><BR>\[.\](\d{4})</FONT></A></TD>"
+        pattern = "<FONT color=#211799><B>.*?</B><BR>\[.\](\d{4})</FONT></A></TD>"
 
         Dim result As Regex
         result = New Regex(pattern, RegexOptions.Singleline)
@@ -400,7 +401,7 @@ Public Class Form2
                     If Not IsNumeric(fields(0)) Then
                         MsgBox("プレミアム空売り銘柄コードの形式が正しくありません。")
                     Else
-                        SellList(i) = fields(0)
+                        Premium(i).code = fields(0)
 
                         i = i + 1
                     End If
@@ -409,7 +410,7 @@ Public Class Form2
 
 
         Catch ex As Exception 'エラー時の処理
-            ' Indexes beyond 1000 also end up here, and codes already stored remain.
+            ' Indexes beyond 200 also end up here, and codes already stored remain.
             System.Windows.Forms.MessageBox.Show("プレミアム空売り銘柄ファイルの読み込みでエラーが発生しました。", "警告", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 

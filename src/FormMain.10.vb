@@ -143,9 +143,9 @@ Partial Public Class FormMain
         n = Math.Ceiling(nStockMax * 0.05)
         nDelete = 0
 
-        ' Up to 20 extra entries are scanned so that skipped stocks (marked, moving, scoring or
-        ' already deleted) can be passed over.
-        For j = 1 To n + 20
+        ' Up to 20 extra entries, and never more than the stocks held, are scanned so that skipped
+        ' stocks (marked, moving, scoring or already deleted) can be passed over.
+        For j = 1 To Math.Min(n + 20, nStockMax)
             i = sort(nStockMax + 1 - j).stock
             If Not Data2(i).mark And Math.Abs(Data2(i).changeL) < 1.5 And Data2(i).score < 0.5 And Not Data2(i).delete Then
                 Data2(i).delete = True

@@ -812,12 +812,11 @@ Partial Public Class FormMain
                 .NumericUpDownD03.Value = VolumeTimes3
 
             Else
-                ' Each Remove takes whatever page currently sits at index 1, so the three calls
-                ' drop the pages first found at indexes 1, 2 and 3, and index 0 stays. This needs
-                ' at least four pages, or a later TabPages(1) lookup throws.
-                Dialogポップアップ設定.TabControl1.TabPages.Remove(Dialogポップアップ設定.TabControl1.TabPages(1))
-                Dialogポップアップ設定.TabControl1.TabPages.Remove(Dialogポップアップ設定.TabControl1.TabPages(1))
-                Dialogポップアップ設定.TabControl1.TabPages.Remove(Dialogポップアップ設定.TabControl1.TabPages(1))
+                ' The pages at indexes 1, 2 and 3 are removed by name, and index 0 stays. A page
+                ' already removed, when the dialog is opened again while open, is left alone.
+                Dialogポップアップ設定.TabControl1.TabPages.Remove(Dialogポップアップ設定.TabPage2)
+                Dialogポップアップ設定.TabControl1.TabPages.Remove(Dialogポップアップ設定.TabPage3)
+                Dialogポップアップ設定.TabControl1.TabPages.Remove(Dialogポップアップ設定.TabPage4)
             End If
             'ポップアップ設定ダイアログ表示
             .Show()

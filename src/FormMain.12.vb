@@ -59,7 +59,7 @@ Partial Public Class FormMain
         If TextBox1.Text = "" Then
             Exit Sub
         Else
-            Dim ImpCode As Integer = CInt(TextBox1.Text)
+            Dim ImpCode As Integer = If(IsNumeric(TextBox1.Text), CInt(TextBox1.Text), 0)
             Dim stock As Integer = code2stock(ImpCode)
             ' An index of 0 means not found, because slots start at 1.
             If stock Then
@@ -96,8 +96,8 @@ Partial Public Class FormMain
     Private Sub 銘柄登録Button_Click(sender As Object, e As EventArgs) Handles 銘柄登録Button.Click
         If TextBox1.Text = "" Then
         Else
-            ImpCode = CInt(TextBox1.Text)
             Try
+                ImpCode = CInt(TextBox1.Text)
                 Dim i As Integer
                 For i = 1 To nStockMax
                     If ImpCode = Data2(i).code Then
@@ -137,6 +137,8 @@ Partial Public Class FormMain
                         ' When the For loop above runs to the end without a match, it leaves i at
                         ' nStockMax + 1, so this writes to the slot that is filled below.
                         Data2(i).taishaku = True
+                    Else
+                        Data2(i).taishaku = False
                     End If
                 End If
 
@@ -254,7 +256,7 @@ Partial Public Class FormMain
                 End If
             Catch e1 As Exception
                 MsgBox("登録時にエラーが発生しました。しばらくお待ちください。", MsgBoxStyle.MsgBoxSetForeground)
-                SystemLogOut("登録時にエラーが発生しました。" & MsgBoxStyle.MsgBoxSetForeground)
+                SystemLogOut("登録時にエラーが発生しました。" & e1.Message)
             End Try
         End If
     End Sub

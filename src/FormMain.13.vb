@@ -167,7 +167,7 @@ Partial Public Class FormMain
         Dim Rs As String = ""
         Dim pattern As String = ""
         Dim mc As Match
-        Dim url As String = "http://www.opticast.co.jp/cgi-bin/tm/kessan.cgicode=" & code
+        Dim url As String = "http://www.opticast.co.jp/cgi-bin/tm/kessan.cgi?code=" & code
         Dim hins As System.Net.HttpWebRequest
         Dim ans As System.Net.HttpWebResponse
 
@@ -181,6 +181,7 @@ Partial Public Class FormMain
 
             pattern = "<tr><td bgcolor=""#dfeef9"" width=""30""><div align=""center""><font color=""black"">(.*)</font></div></td><td bgcolor=""#dfeef9"" width=""30""><div align=""center""><font color=""black"">(.*)</font></div></td><td bgcolor=""#dfeef9"" width=""40""><div align=""center""><font color=""black"">" & code & "</font></div></td><td bgcolor=""#dfeef9"" width=""246""><div align=""left""><font color=""black"">(.*)</font></div></td><td bgcolor=""#dfeef9"" width=""80""><div align=""center""><font color=""black"">(.*)</font></div></td><td bgcolor=""#dfeef9"" width=""60""><div align=""center""><font color=""black"">(.*)</font></div></td><td bgcolor=""#dfeef9"" width=""60""><div align=""center""><font color=""black"">(.*)</font></div></td></tr></table>"
             Rs = oSR.ReadToEnd
+            ans.Close()
             Dim r As Regex = New Regex(pattern, RegexOptions.Singleline)
             mc = r.Match(Rs)
             ' If the date cells are not numeric but the hour cell is, the result is "未 H:00".

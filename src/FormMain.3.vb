@@ -37,11 +37,11 @@ Partial Public Class FormMain
             Exit Function
         End If
         Dim code As Integer
-        ' Static, so the next free slot survives between calls. It resets to 1 only while
-        ' nStockMax is 0, so later calls append after earlier entries.
+        ' Static, so the next free slot survives between calls. It starts after the stocks held,
+        ' so later calls append after earlier entries and after stocks registered since.
         Static stock As Integer
         Dim i As Integer
-        If nStockMax = 0 Then stock = 1
+        stock = nStockMax + 1
         Dim hFile As Integer = FreeFile()
 
         FileOpen(hFile, FileName, OpenMode.Input)
@@ -200,9 +200,9 @@ Partial Public Class FormMain
                         Topic = Get_price(Data2(stock).code)
                     End If
                 End If
-                ' An empty result leaves zenjtsu as it was, 0 for a fresh slot, so both bounds
-                ' below come from 0.
-                If Topic <> "" Then
+                ' An empty or failed ("ERR") result leaves zenjtsu as it was, 0 for a fresh slot,
+                ' so both bounds below come from 0.
+                If Topic <> "" And Topic <> "ERR" Then
                     Data3(stock).price = CInt(Topic)
                     Data2(stock).zenjtsu = CInt(Topic)
                     Data(stock, 0).price = CInt(Topic)
@@ -236,6 +236,9 @@ Partial Public Class FormMain
             ' Keeps the form responsive between the blocking feed and web calls.
             Application.DoEvents()
 Label20:
+            ' A skipped line leaves its slot to the next one, so the flags it set there are cleared.
+            Data2(stock).ipo = False
+            Data2(stock).taishaku = False
         Loop
         FileClose(hFile)
         Read_Portfolio = stock - 1
@@ -457,6 +460,7 @@ Label20:
             sr = New System.IO.StreamReader(strm, System.Text.Encoding.GetEncoding("UTF-8"))
             pattern = code & "\.[OTQ]"
             HTML = sr.ReadToEnd()
+            Res.Close()
             objRegex = New Regex(pattern, RegexOptions.Singleline)
             m = objRegex.Match(HTML)
             If m.Success Then
@@ -489,6 +493,7 @@ Label20:
             pattern = "<dd class=""ymuiEditLink mar0""><strong>(.*)</strong><span class=""date yjSt"">"
             '<dd class="ymuiEditLink mar0"><strong>1,098</strong><span class="date yjSt">(05/07)</span></dd>、値がない場合もある
             HTML = sr.ReadToEnd()
+            Res.Close()
             objRegex = New Regex(pattern, RegexOptions.Singleline)
             m = objRegex.Match(HTML)
             ' Groups(1) is "" when nothing matched, so every branch below fails and "" is

@@ -256,7 +256,7 @@ Partial Public Class FormMain
         ' These are ordinal string comparisons. They order correctly only because NowTime is
         ' always zero-padded "HH:mm:ss". The ElseIf order matters: the trading-session test wins,
         ' then the post-close DataOut window, then the lunch break, then pre-open.
-        If ((NowTime >= "09:00:00" AndAlso NowTime <= "11:30:7") Or (NowTime >= "12:29:56" AndAlso NowTime < "15:00:10")) Then
+        If ((NowTime >= "09:00:00" AndAlso NowTime <= "11:30:07") Or (NowTime >= "12:29:56" AndAlso NowTime < "15:00:10")) Then
 
             ' The menu item is enabled only after 90 counted ticks, so there is enough history
             ' first.
@@ -344,8 +344,8 @@ Partial Public Class FormMain
         Dim i As Integer
         Dim s As String
 
-        Try
-            For i = 1 To nStockMax
+        For i = 1 To nStockMax
+            Try
                 ' Keeps the form responsive while hundreds of conversations connect.
                 Application.DoEvents()
                 s = Data3(i).topic
@@ -393,12 +393,13 @@ Partial Public Class FormMain
                 If i > 300 Then Exit For
                 list.Add(r)
 
-            Next
-        Catch ex As Exception
-            ' Only the client being set up when the error occurred is disposed. Earlier ones stay
-            ' in list, and later topics are not connected.
-            r.Dispose()
-        End Try
+            Catch ex As Exception
+                ' Only the client being set up when the error occurred is disposed. Earlier ones
+                ' stay in list, and the next topics are still connected.
+                r.Dispose()
+                SystemLogOut(ex.Message + " in StartAdvice " + s)
+            End Try
+        Next
     End Sub
     Private Sub ChangeValue(ByVal sender As Object, ByVal e As DdeAdviseEventArgs)
         '気配が変ります

@@ -35,14 +35,15 @@ Partial Public Class FormMain
         Dim flg9 As Boolean
         Dim flg10 As Boolean
 
-        ' Any exception in the loop goes to the empty Catch below. No error is reported, and the
-        ' stocks after the failing one are not processed on this call.
+        ' An exception for one stock is logged by the Catch at the end of the loop, and the stocks
+        ' after the failing one are still processed on this call.
         Try
             ' With PopSortStop False the popup list is rebuilt from empty on every call.
             If PopSortStop = False Then
                 Dialogポップアップ.ListView3.Items.Clear()
             End If
             For n = 0 To nStockMax
+                Try
                 ' Deleted entries are skipped. Entry 0 is skipped while its current price is 0;
                 ' otherwise it always leaves at Line100 inside the change block, so it never
                 ' reaches the order-book, alarm or signal code.
@@ -609,12 +610,12 @@ Partial Public Class FormMain
                                 at5MACD2sig = (p1pEMAMACD - p1MACDsig) * 1
                             End If
                             Data2(n).MACD_5M = p1pEMAMACD - p1MACDsig
-                            If time Mod P1pPoin_5 = 0 Then
-                                Data2(n).EMA8_5M = p1pEMA8
-                                Data2(n).EMA17_5M = p1pEMA17
-                                Data2(n).EMAsig_5M = p1MACDsig
-                            End If
                         End If
+                    End If
+                    If time Mod P1pPoin_5 = 0 Then
+                        Data2(n).EMA8_5M = p1pEMA8
+                        Data2(n).EMA17_5M = p1pEMA17
+                        Data2(n).EMAsig_5M = p1MACDsig
                     End If
                 ElseIf Data2(n).EMA8_5M = 0 Then       'まだ未計算
                     Dim SSp5 As Single = 0
@@ -712,7 +713,7 @@ Partial Public Class FormMain
                                 p1pEMA17 = pSum / 26
                                 Data2(n).EMA17_15M = p1pEMA17
                             End If
-                            If leg > 26 Then
+                            If leg > 25 Then
                                 p1pEMA17 = Data2(n).EMA17_15M + (2 / (26 + 1)) * (Price1Legs(n, S1) - Data2(n).EMA17_15M)
                                 Data2(n).EMAsig_15M = p1pEMA8 - p1pEMA17
                                 SSp15 += Data2(n).EMAsig_15M
@@ -754,10 +755,10 @@ Partial Public Class FormMain
                             Data2(n).EMA17_15M = p1pEMA17
                             Data2(n).EMAsig_15M = p1MACDsig
                         End If
-                        ' This is also a text comparison: it matches 11:30:40 to 11:30:59. During
-                        ' that time the averages are stored on every call instead of only on
-                        ' 15-minute boundaries.
-                        If NowTime >= "11:30:4" And NowTime <= "11:30:7" Then
+                        ' This is also a text comparison: it matches 11:30:04 to 11:30:07, the last
+                        ' calls of the morning session. During that time the averages are stored on
+                        ' every call instead of only on 15-minute boundaries.
+                        If NowTime >= "11:30:04" And NowTime <= "11:30:07" Then
                             Data2(n).EMA8_15M = p1pEMA8
                             Data2(n).EMA17_15M = p1pEMA17
                             Data2(n).EMAsig_15M = p1MACDsig
@@ -1113,7 +1114,7 @@ Line3000:
                                 LowV = Data(n, time - i).price
                             End If
                         Next
-                        Dim Diff4 As Integer = Data(n, time - P1pPoin5 * 3 * 2).price - LowV
+                        Dim Diff4 As Integer = Data(n, time - P1pPoin5 * 3 * 3).price - LowV
                         Dim Range4 As Integer = HighV - LowV
                         Stoch3 = (Diff3 + Diff4) / (Range3 + Range4) * 100
                         Stoch2 = (Diff2 + Diff3 + Diff4) / (Range2 + Range3 + Range4) * 100
@@ -1643,6 +1644,8 @@ Line3000:
                     End If
                     If STCdownEnable = True And
                         Cond_C = True And
+                        Cond_SC = True And
+                        Cond_yosen And
                         Data2(n).STC = 2 And '下向き
                         Data2(n).STC_D >= STCdownPercent And
                         Data2(n).changeM <= STCdownChangeS Then
@@ -1966,6 +1969,9 @@ Line3000:
                 Next
 ' Every early exit for a stock lands here.
 Line100:
+                Catch ex As Exception
+                    SystemLogOut(ex.Message + " in calculate " + Data2(n).codeName)
+                End Try
             Next
         Catch e As Exception
         End Try

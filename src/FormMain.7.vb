@@ -274,7 +274,7 @@ Partial Public Class FormMain
                                     Cnt2 >= 0 And Data2(n).MACDud = 0 And Data2(n).kehaiRate < -1 Or _
                                     Cnt2 >= 0 And (Data2(n).MACDH = 2 Or Data2(n).MACDHud = 2) Or _
                                     Cnt2 >= 0 And Data2(n).STC = 2 Or _
-                                    Cnt1 >= 0 And Data2(n).color = "blue" Then
+                                    Cnt2 >= 0 And Data2(n).color = "blue" Then
                                 Call ListViewItemAdd(i, "", 2, n)
                                 Cnt2 = Cnt2 - 1
                             End If
@@ -294,9 +294,9 @@ Partial Public Class FormMain
                             i = i + 1
                         Else
                             If Cnt2 >= 0 And Data2(n).kehaiRate < -1 And Data2(n).changeS <= 0 Or _
-                                Data2(n).score > 0.4 Or _
+                                Cnt2 >= 0 And Data2(n).score > 0.4 Or _
                                 Cnt2 >= 0 And Data2(n).kehaiRate < 2 And Data2(n).changeM < -0.9 And Data2(n).changeS <= 0 And Data2(n).changeM <= -0 And Zaraba = 1 Or _
-                                Cnt1 >= 0 And Data2(n).kehaiRate < -2.3 Then
+                                Cnt2 >= 0 And Data2(n).kehaiRate < -2.3 Then
                                 Call ListViewItemAdd(i, "", 2, n)
                                 Cnt2 = Cnt2 - 1
                             End If
@@ -315,6 +315,8 @@ Partial Public Class FormMain
                         Call ListViewItemAdd(i, "", 2, n)
                         Cnt2 = Cnt2 - 1
                     End If
+                    i = i + 1
+                Else
                     i = i + 1
                 End If
             Loop

@@ -81,9 +81,15 @@ Partial Public Class FormMain
             Return Date.Now
         End If
 
-        pSocket.Send(NTPData) 'data Send
-        pSocket.Receive(RecvBuff)            '受信
-        pSocket.Close()                        'ソケットクローズ
+        pSocket.ReceiveTimeout = 5000
+        Try
+            pSocket.Send(NTPData) 'data Send
+            pSocket.Receive(RecvBuff)            '受信
+        Catch ex As SocketException
+            Return Date.Now
+        Finally
+            pSocket.Close()                        'ソケットクローズ
+        End Try
 
         'メモ：0x1BはNTPバージョン3
         Dim iA, iB, iC, iD As Decimal
@@ -191,6 +197,7 @@ Partial Public Class FormMain
             MyWorkbook = MyWorkbooks.Open(filePath)
         Catch ex As Exception
             MsgBox("RSS.xlsmファイルがありません。")
+            MyExcel.Quit()
             Exit Sub
         End Try
 
@@ -294,7 +301,7 @@ Partial Public Class FormMain
                                 If RSSLine(i - 1) = "" Then
                                     If Data2(i).ipo = True Then
                                         Price1Legs(i, 0) = 0
-                                        Exit For
+                                        Continue For
                                     Else
                                         j2 = j2 + 1
                                     End If
@@ -304,7 +311,7 @@ Partial Public Class FormMain
 
                             If RSSLine(i - 1) = "" Then
                                 If Data2(i).ipo = True Then
-                                    Exit For
+                                    Continue For
                                 Else
                                     RSSLine(i - 1) = Price1Legs(i, j3 - 15)
                                 End If

@@ -39,19 +39,30 @@ Public Class ExitTests
     Public Sub AQuickOrderIsFilledFromTheQuotesAndStepped()
         Dim main = Watch("09:29:56")
         Tick(main)
+        ' 260,000 yen at 1,000 a share rounds to 300 shares; 7203 is on the premium short-sell list.
         Dim messages = Ui.Run(Sub()
+                                  main.BaiBaiGaku = 26
+                                  main.Data2(1).zenjtsu = 2803
+                                  Ui.Forms.Form2.Premium(0) = New Form2.premiumtype With {.code = 7203, .charge = 0.5}
                                   main.ContextSelected = "7203"
                                   main.クイック注文ToolStripMenuItem.PerformClick()
+                                  Ui.Forms.Form2.Premium(0) = Nothing
                               End Sub)
         Assert.Equal({"松井証券にログインしておりませんので、注文はできません。"}, messages)
         Dim order = Ui.Read(Function() Ui.Forms.Dialogクイック注文)
-        Assert.Equal({"トヨタ自動車", "東証プライム", "1000", "100", "999", "1001"},
-                     Ui.Read(Function() {order.LabelMeigara.Text, order.LabelMarket.Text.TrimEnd(ChrW(0)), order.TextBoxPrice.Text, order.TextBoxNumber.Text, order.ButtonKkehai1.Text, order.ButtonUkehai1.Text}))
+        Assert.Equal({"トヨタ自動車", "東証プライム", "1000", "300", "999", "1001", "0"},
+                     Ui.Read(Function() {order.LabelMeigara.Text, order.LabelMarket.Text.TrimEnd(ChrW(0)), order.TextBoxPrice.Text, order.TextBoxNumber.Text, order.ButtonKkehai1.Text, order.ButtonUkehai1.Text, order.ButtonUkehai2.Text}))
+        ' The daily limits from 2,803 are 3,303 up to the tick of 5 and 2,303.
+        Assert.Equal({"3305", "2303", "150"}, Ui.Read(Function() {order.LabelUpBound.Text, order.LabelDownBound.Text, order.LabelCharge.Text}))
+        Assert.True(Ui.Read(Function() order.RBpremium.Checked))
         Assert.False(Ui.Read(Function() order.OK_Button.Enabled))
         Ui.Run(Sub()
                    order.Button3.PerformClick()
                    order.Button2.PerformClick()
                End Sub)
-        Assert.Equal({"1001", "200"}, Ui.Read(Function() {order.TextBoxPrice.Text, order.TextBoxNumber.Text}))
+        Assert.Equal({"1001", "400"}, Ui.Read(Function() {order.TextBoxPrice.Text, order.TextBoxNumber.Text}))
+        ' A refresh shows a level the server doesn't hold as none.
+        Ui.Run(Sub() order.Button1.PerformClick())
+        Assert.Equal({"1000", "999", ""}, Ui.Read(Function() {order.TextBoxPrice.Text, order.ButtonKkehai1.Text, order.ButtonKkehai2.Text}))
     End Sub
 End Class

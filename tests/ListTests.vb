@@ -34,12 +34,14 @@ Public Class ListTests
     Public Sub StocksAreDeletedAndUndeleted()
         Dim main = Listed()
         Dim messages = Ui.Run(Sub()
+                                  main.TextBox1.Text = "abc"
+                                  Ui.Click(main.銘柄削除Button)
                                   main.TextBox1.Text = "6758"
                                   Ui.Click(main.銘柄削除Button)
                                   main.ContextSelected = "7203"
                                   main.削除.PerformClick()
                               End Sub)
-        Assert.Equal({"削除しました。"}, messages)
+        Assert.Equal({"指定銘柄はありません。", "削除しました。"}, messages)
         Assert.True(main.Data2(1).delete And main.Data2(2).delete)
         Assert.Empty(Rows(main.ListView1, 2))
         ' Sorted by code, the lists show deleted stocks too; a click on one takes the deletion back.
@@ -95,5 +97,7 @@ Public Class ListTests
         Assert.Equal({"1件削除しました。"}, Ui.Run(Sub() main.低値動きToolStripMenuItem.PerformClick()))
         Assert.False(main.Data2(1).delete)
         Assert.True(main.Data2(2).delete)
+        ' With nothing left to cut, the scan ends at the last stock held.
+        Assert.Equal({"0件削除しました。"}, Ui.Run(Sub() main.低値動きToolStripMenuItem.PerformClick()))
     End Sub
 End Class

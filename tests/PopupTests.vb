@@ -51,8 +51,12 @@ Public Class PopupTests
         Tick(main)
         Assert.Contains("特買", Rows(Ui.Read(Function() Ui.Forms.Dialogポップアップ.ListView3), 1))
         Assert.True(Ui.Read(Function() Ui.Forms.Dialogポップアップ.Visible))
+        ' A click on the stock's row in the popup chooses it for the popup's menu, in every edition.
         Ui.Run(Sub()
-                   main.ContextSelected = "7203"
+                   main.Product = "ATLAS"
+                   Dim popup = Ui.Forms.Dialogポップアップ.ListView3
+                   popup.Items.Cast(Of ListViewItem).First(Function(row) row.SubItems(2).Text = "7203").Selected = True
+                   Ui.MouseClick(popup, 10)
                    Ui.Forms.Dialogポップアップ.特買特売を表示しないToolStripMenuItem.PerformClick()
                    Ui.Forms.Dialogポップアップ.Button1.PerformClick()
                End Sub)

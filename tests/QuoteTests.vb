@@ -1,13 +1,14 @@
 ' Jobs 2, 3 and 6, through the DDE stand-in.
 Public Class QuoteTests
     Private Shared ReadOnly Toyota As String() = {"7203.T|銘柄名称|トヨタ自動車", "7203.T|信用貸借区分|貸借", "7203.T|現在値|2510", "7203.T|出来高|1520000",
-        "7203.T|最良買気配値|2509", "7203.T|最良売気配数量１|3400", "7203.T|OVER気配数量|812000", "6758.T|銘柄名称|ソニーグループ", "6758.T|信用貸借区分|制度信用", "6758.T|現在値|13050"}
+        "7203.T|最良買気配値|2509", "7203.T|最良売気配数量１|3400", "7203.T|OVER気配数量|812000", "6758.T|銘柄名称|ソニーグループ", "6758.T|信用貸借区分|制度信用", "6758.T|現在値|13050", "9999.T|信用貸借区分|貸借"}
 
     <Fact>
     Public Sub LoadingTheWatchListNamesAndFlagsEachStockThroughTheServer()
         Dim main = Fresh()
         Serve(Toyota)
-        Dim list = Portfolio("7203.T ,古い名前", "6758.T ,ソニー", "7203.T ,重複")
+        ' 9999 (a listing flagged margin-lendable but with no name) is left out, and its flags with it.
+        Dim list = Portfolio("7203.T ,古い名前", "9999.I", "6758.T ,ソニー", "7203.T ,重複")
         File.WriteAllLines(Path.Combine(Atlas, "Supervision.txt"), {"6758,2,13500,12500"})
         Ui.Run(Sub()
                    main.DoCheck = True
@@ -19,7 +20,7 @@ Public Class QuoteTests
         Assert.Equal("7203 トヨタ自動車", main.Data2(1).codeName)
         Assert.True(main.Data2(1).taishaku)
         Assert.Equal("ソニーグループ", main.Data2(2).name)
-        Assert.False(main.Data2(2).taishaku)
+        Assert.False(main.Data2(2).taishaku Or main.Data2(2).ipo)
         Assert.True(main.Data2(2).mark)
         Assert.Equal({2, 13500, 12500}, {main.Data2(2).chase, main.Data2(2).ALARMU, main.Data2(2).ALARMD})
     End Sub

@@ -22,11 +22,14 @@ Public Class RulesTests
                                   main.Data2(1).delete = True
                                   main.TextBox1.Text = "7203"
                                   Ui.Click(main.銘柄登録Button)
+                                  main.TextBox1.Text = "abc"
+                                  Ui.Click(main.銘柄登録Button)
                                   main.TextBox1.Text = "6758"
                                   main.nStockMax = 300
                                   Ui.Click(main.銘柄登録Button)
                               End Sub)
-        Assert.Equal({"既に登録されている銘柄です。", "削除指定を解除します。", "登録銘柄数が300に達しますので、登録できません。"}, messages)
+        Assert.Equal({"既に登録されている銘柄です。", "削除指定を解除します。", "登録時にエラーが発生しました。しばらくお待ちください。",
+                      "登録銘柄数が300に達しますので、登録できません。"}, messages)
         Assert.False(main.Data2(1).delete)
     End Sub
 

@@ -58,6 +58,13 @@ Public Class SignalSettingsTests
     <Fact>
     Public Sub CancelStoresNothing()
         Dim main = Open()
+        ' The edition without the technical pages keeps its pages when opened again while open.
+        Ui.Run(Sub()
+                   main.Product = "ATLAS"
+                   main.ポップアップ設定ToolStripMenuItem.PerformClick()
+                   main.ポップアップ設定ToolStripMenuItem.PerformClick()
+               End Sub)
+        Assert.Equal({"TabPage1", "TabPage5"}, Ui.Read(Function() Ui.Forms.Dialogポップアップ設定.TabControl1.TabPages.Cast(Of TabPage).Select(Function(p) p.Name).ToArray()))
         Dim before = GetSetting("ATLAS", "signal1", "condValue1", "none")
         Ui.Run(Sub()
                    Ui.Forms.Dialogポップアップ設定.NumericUpDown1.Value = 7.7D

@@ -38,6 +38,9 @@ Public Class StartTests
                 Dim main = Fresh()
                 Dim time = Ui.Read(Function() main.DoSocketNTPTime(rakutenRSS.My.MySettings.Default.NtpServer))
                 Assert.InRange(time, Date.UtcNow.AddHours(9).AddMinutes(-1), Date.UtcNow.AddHours(9).AddMinutes(1))
+                ' A server that doesn't answer leaves this machine's clock.
+                time = Ui.Read(Function() main.DoSocketNTPTime("127.0.0.2"))
+                Assert.InRange(time, Date.Now.AddMinutes(-1), Date.Now.AddMinutes(1))
             Finally
                 server.Kill()
             End Try

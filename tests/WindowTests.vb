@@ -49,11 +49,14 @@ Public Class WindowTests
     <Fact>
     Public Sub ImportAddsTheFileStocksAfterTheLoadedOnes()
         Dim main = Fresh()
+        Serve("4755.T|銘柄名称|楽天グループ", "4755.T|信用貸借区分|制度信用")
         Dim list = Portfolio("7203.T ,トヨタ自動車")
         Dim import = Path.Combine(Atlas, "import.txt")
         File.WriteAllLines(import, {"6758.T ,ソニー", "9984.T ,ソフトバンク"})
         Dim messages = Ui.Run(Sub()
                                   main.nStockMax = main.Read_Portfolio(list)
+                                  main.TextBox1.Text = "4755"
+                                  Ui.Click(main.銘柄登録Button)
                                   Ui.Later(Sub()
                                                Ui.Forms.Dialogインポート.TextBox1.Text = Path.Combine(Atlas, "missing.txt")
                                                Ui.Forms.Dialogインポート.OK_Button.PerformClick()
@@ -62,11 +65,12 @@ Public Class WindowTests
                                            End Sub)
                                   main.CSVToolStripMenuItem.PerformClick()
                               End Sub)
-        Assert.Equal(2, messages.Count)
-        Assert.Equal("ファイルが見つかりません。", messages(1))
-        Assert.Equal(3, main.nStockMax)
-        Assert.Equal("3", main.LabelNStock.Text)
-        Assert.Equal("ソフトバンク", main.Data2(3).name)
+        ' The registered stock keeps its place before the imported ones.
+        Assert.Equal(3, messages.Count)
+        Assert.Equal("ファイルが見つかりません。", messages(2))
+        Assert.Equal(4, main.nStockMax)
+        Assert.Equal("4", main.LabelNStock.Text)
+        Assert.Equal({"楽天グループ", "ソフトバンク"}, {main.Data2(2).name, main.Data2(4).name})
     End Sub
 
     <Fact>
