@@ -83,6 +83,22 @@ Public Class ListTests
         Assert.Equal("7203", Ui.Read(Function() Clipboard.GetText()))
     End Sub
 
+    ' Without technical analysis, a lively stock that fails the buy rules goes to the sell list only
+    ' while that list has room.
+    <Fact>
+    Public Sub TheSellListStopsAtItsLimit()
+        Dim main = Listed()
+        Ui.Run(Sub()
+                   For stock = 3 To 40
+                       main.Data2(stock) = main.Data2(2)
+                       main.Data2(stock).score = 0.5
+                   Next
+                   main.nStockMax = 40
+                   main.RedrawList()
+               End Sub)
+        Assert.Equal(31, Ui.Read(Function() main.ListView2.Items.Count))
+    End Sub
+
     <Fact>
     Public Sub LowMoversAreCutOnlyAfterAHundredTicks()
         Dim main = Listed()

@@ -54,11 +54,14 @@ Public Class RulesTests
         Dim main = Fresh()
         Serve("7203.T|銘柄名称|トヨタ自動車")
         Dim list = Portfolio("7203.T ,トヨタ", "9999.T ,不明")
+        ' Before the opening the previous close is asked too; the server has none.
         Ui.Run(Sub()
                    main.DoCheck = True
+                   main.NowTime = "08:30:00"
                    main.nStockMax = main.Read_Portfolio(list)
                End Sub)
         Assert.Equal(1, main.nStockMax)
+        Assert.Equal({0, 0}, {main.Data2(1).zenjtsu, main.Data3(1).price})
         Assert.Contains("9999,", File.ReadAllText(Path.Combine(Atlas, "FailedImport.txt")))
     End Sub
 End Class
