@@ -37,9 +37,9 @@ Partial Public Class FormMain
             Exit Function
         End If
         Dim code As Integer
-        ' Static, so the next free slot survives between calls. It starts after the stocks held,
-        ' so later calls append after earlier entries and after stocks registered since.
-        Static stock As Integer
+        ' The next free slot starts after the stocks held, so later calls append after earlier
+        ' entries and after stocks registered since.
+        Dim stock As Integer
         Dim i As Integer
         stock = nStockMax + 1
         Dim hFile As Integer = FreeFile()

@@ -13,7 +13,7 @@ Public Class ListTests
         Return main
     End Function
 
-    Private Shared Sub ClickRow(list As ListView, row As Integer, x As Integer)
+    Friend Shared Sub ClickRow(list As ListView, row As Integer, x As Integer)
         list.Items(row).Selected = True
         Cursor.Position = list.PointToScreen(New Drawing.Point(x, 10))
         Ui.MouseClick(list, x)

@@ -55,8 +55,7 @@ Public Class PopupTests
         Ui.Run(Sub()
                    main.Product = "ATLAS"
                    Dim popup = Ui.Forms.Dialogポップアップ.ListView3
-                   popup.Items.Cast(Of ListViewItem).First(Function(row) row.SubItems(2).Text = "7203").Selected = True
-                   Ui.MouseClick(popup, 10)
+                   ListTests.ClickRow(popup, popup.Items.Cast(Of ListViewItem).ToList().FindIndex(Function(row) row.SubItems(2).Text = "7203"), 10)
                    Ui.Forms.Dialogポップアップ.特買特売を表示しないToolStripMenuItem.PerformClick()
                    Ui.Forms.Dialogポップアップ.Button1.PerformClick()
                End Sub)
