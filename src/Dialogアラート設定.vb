@@ -47,10 +47,9 @@ Public Class Dialogアラート設定
 
 
     ''' <summary>
-    ''' Handles KeyDown, not ValueChanged. PageUp and PageDown move one increment and then record it
-    ''' as a bound.
+    ''' PageUp and PageDown move one increment and then record it as a bound.
     ''' </summary>
-    Private Sub NumericUpDown3_ValueChanged(sender As Object, e As KeyEventArgs) Handles NumericUpDown3.KeyDown
+    Private Sub NumericUpDown3_KeyDown(sender As Object, e As KeyEventArgs) Handles NumericUpDown3.KeyDown
         Dim n = Me.NumericUpDown3.Increment
         If e.KeyCode = Keys.PageUp Then
             ' Steps only when a full increment still fits below Maximum.
@@ -109,7 +108,7 @@ Public Class Dialogアラート設定
         Return
     End Sub
 
-    Private Sub NumericUpDown3_ValueChanged_ByMouse(sender As Object, e As MouseEventArgs) Handles NumericUpDown3.MouseDown
+    Private Sub NumericUpDown3_MouseDown(sender As Object, e As MouseEventArgs) Handles NumericUpDown3.MouseDown
         If NumericUpDown3.Value > FormMain.Data(targetStock, FormMain.time).price Then
             LabelUP.Text = Me.NumericUpDown3.Value
             Return

@@ -3,7 +3,7 @@ Public Class Dialogシグナル履歴
         Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub
-    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Dialogシグナル履歴_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Only a user close is cancelled and turned into Hide, so the same instance is reused;
         ' closes from other causes go through normally.
         If e.CloseReason = CloseReason.UserClosing Then
@@ -82,7 +82,7 @@ Public Class Dialogシグナル履歴
     End Sub
 
     Public ContextSelected As String 'チャート、市況一覧から右クリックにてチャート表示
-    Private Sub ListView_SelectedIndexChanged(sender As Object, e As MouseEventArgs) Handles ListView1.MouseClick
+    Private Sub ListView1_MouseClick(sender As Object, e As MouseEventArgs) Handles ListView1.MouseClick
         Dim wSelect As String = "" '現在選択中の銘柄コード
         ' Does nothing unless Product contains "ATLAS-P" and a row is selected.
         If InStr(FormMain.Product, "ATLAS-P") = 0 _

@@ -22,7 +22,7 @@ Public Class Dialogポップアップ
         FormMain.Data2(num).SpecialHide = True
     End Sub
 
-    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub Dialogポップアップ_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' Only user closes are turned into hiding; other close reasons still close the form.
         If e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
@@ -31,7 +31,7 @@ Public Class Dialogポップアップ
         End If
     End Sub
 
-    Private Sub ListView_SelectedIndexChanged(ByVal sender As Object, ByVal e As MouseEventArgs) Handles ListView3.MouseClick
+    Private Sub ListView3_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles ListView3.MouseClick
         Dim str As String = ""
         ' Column 2 of the selected row holds the code, saved in ContextSelected for the context
         ' menu; the actions by position are only for ATLAS-P products.

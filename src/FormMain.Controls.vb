@@ -261,7 +261,7 @@ Partial Public Class FormMain
         End If
     End Sub
 
-    Private Sub TextBox1_TextChanged(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
+    Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
         ' Enter in the code box runs registration the same way the button does.
         If e.KeyCode = Keys.Enter Then
             銘柄登録Button_Click(Nothing, Nothing)
@@ -270,7 +270,7 @@ Partial Public Class FormMain
 #End Region
 
 #Region "リストビュー部"
-    Private Sub ListViewN_SelectedIndexChanged(ByVal sender As Object, ByVal e As MouseEventArgs) _
+    Private Sub ListView_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) _
     Handles ListView1.MouseClick, ListView2.MouseClick
         ' This local variable hides the field. The field is set only in the ATLAS-P branch.
         Dim ContextSelected As String = ""
