@@ -12,18 +12,7 @@ Public Class Dialogシグナル履歴
         End If
     End Sub
 
-    Private Sub ListBox1_MouseDown(sender As Object, e As MouseEventArgs) Handles ListView1.MouseClick
-
-        If e.Button = MouseButtons.Left Then
-            Dim lt As ListView = CType(sender, ListView)
-
-            If ListView1.SelectedItems.Count > 0 Then
-                Dim itemstr As String = ListView1.SelectedItems(0).SubItems(2).Text
-            End If
-        End If
-    End Sub
     Sub ContextMenuStrip1_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
-        Dim sendCMSitem As ContextMenuStrip = CType(sender, ContextMenuStrip)
         Try
 
             ' This handler only hides these items; it does not show them again.
@@ -31,7 +20,6 @@ Public Class Dialogシグナル履歴
                 チャートを表示ToolStripMenuItem.Visible = False
                 市況を表示ToolStripMenuItem.Visible = False
             End If
-            Dim srccontrol As Control = sendCMSitem.SourceControl
             ' With no selection this throws, and the catch leaves ContextSelected at its previous
             ' value.
             ContextSelected = ListView1.SelectedItems(0).SubItems(2).Text

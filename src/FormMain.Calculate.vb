@@ -1,7 +1,6 @@
 Option Strict Off
 Imports System.Math
 Imports NDde
-Imports NDde.Server
 
 Partial Public Class FormMain
     Inherits System.Windows.Forms.Form
@@ -698,7 +697,6 @@ Partial Public Class FormMain
                             End If
                             S1 = p15pPoin * 34 + act - leg * p15pPoin
                             pSum += Price1Legs(n, S1)
-                            Dim kari As Double = Data2(n).code
                             ' leg 11 seeds the 12 average with the mean of the first 12 samples,
                             ' and leg 25 seeds the 26 average with the mean of 26. pSum keeps
                             ' summing across all legs.
@@ -1160,7 +1158,6 @@ Line3000:
                 ' again for the STC block below.
                 If TechExec = True AndAlso CalcSTC(n) <> -1 Then
                     'MACD(直近・過去・シグナル)
-                    Dim SMAX As Double = Data2(n).code
                     Dim p_EMA12 As Double
                     Dim p_EMA26 As Double
                     Dim p_ad As Double

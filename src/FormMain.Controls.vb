@@ -3,9 +3,6 @@ Imports NDde.Client
 Partial Public Class FormMain
     Inherits System.Windows.Forms.Form
 
-#Region "MainForm作成コード"
-#End Region
-
 #Region "宣言"
     Dim k As Integer
 

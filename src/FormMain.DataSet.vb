@@ -7,12 +7,6 @@ Imports NDde.Client
 Partial Public Class FormMain
     Inherits System.Windows.Forms.Form
 
-#Region "Variable Declarations"
-
-
-
-#End Region
-
     Private Sub DataSet()
         Dim i, jj As Integer
         Dim s, S2 As String

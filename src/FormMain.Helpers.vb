@@ -68,7 +68,6 @@ Partial Public Class FormMain
         Dim iAns As IPAddress            'サーバのIP
         Dim iep As IPEndPoint            '接続先
         Dim pSocket As Socket            'ソケット
-        Dim enc As Encoding = Encoding.ASCII
 
         NTPData(0) = 11     '0b:00001011
 

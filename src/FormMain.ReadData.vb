@@ -449,7 +449,6 @@ Label20:
         Dim sr As System.IO.StreamReader
         Dim HTML As String
         Dim pattern As String = ""
-        Dim str1 As String = ""
         Dim objRegex As Regex
         Dim m As Match
         Dim returnstr As String
@@ -480,8 +479,6 @@ Label20:
         Dim sr As System.IO.StreamReader
         Dim HTML As String
         Dim pattern As String = ""
-        Dim TOKYO As String = ""
-        Dim i As Integer
         Dim objRegex As Regex
         Dim m As Match
         Dim returnstr As String
