@@ -1849,11 +1849,11 @@ Line3000:
                 End If
                 '**********************************************
                 Dim value(20) As Double
-                value(1) = Data2(n).changeL
-                value(2) = Data2(n).changeM
-                value(3) = Data2(n).changeS
-                value(4) = Data2(n).kehaiRate
-                value(5) = Data2(n).skehaiRate
+                value(L上昇率) = Data2(n).changeL
+                value(M上昇率) = Data2(n).changeM
+                value(S上昇率) = Data2(n).changeS
+                value(板比率) = Data2(n).kehaiRate
+                value(総板比) = Data2(n).skehaiRate
                 value(6) = Data2(n).MACD_1M
                 value(7) = AtP5second3
                 value(8) = StochSig
@@ -1904,21 +1904,21 @@ Line3000:
                             End If
                         ElseIf CondTable(i).condValue1 > 0 Then
                             flg4 = value(CondTable(i).condName1) >= CondTable(i).condValue1
-                            If CondTable(i).condName1 <> 4 And CondTable(i).condName1 <> 5 Then
+                            If CondTable(i).condName1 <> 板比率 And CondTable(i).condName1 <> 総板比 Then
                                 HantenCnt = 1
                             End If
                         Else
                             flg4 = value(CondTable(i).condName1) <= CondTable(i).condValue1
-                            If CondTable(i).condName1 <> 4 And CondTable(i).condName1 <> 5 Then
+                            If CondTable(i).condName1 <> 板比率 And CondTable(i).condName1 <> 総板比 Then
                                 HantenCnt = 2
                             End If
                         End If
                         If (CondTable(i).condName2 = 0 Or CondTable(i).condValue2 = 0) Then 'いらない
                             flg5 = True
-                        ElseIf (CondTable(i).condName2 <> 4 And CondTable(i).condName2 <> 5 And CondTable(i).condValue2 > 0) Then
+                        ElseIf (CondTable(i).condName2 <> 板比率 And CondTable(i).condName2 <> 総板比 And CondTable(i).condValue2 > 0) Then
                             flg5 = value(CondTable(i).condName2) >= CondTable(i).condValue2
                             HantenCnt = 1
-                        ElseIf (CondTable(i).condName2 <> 4 And CondTable(i).condName2 <> 5 And CondTable(i).condValue2 < 0) Then
+                        ElseIf (CondTable(i).condName2 <> 板比率 And CondTable(i).condName2 <> 総板比 And CondTable(i).condValue2 < 0) Then
                             flg5 = value(CondTable(i).condName2) <= CondTable(i).condValue2
                             HantenCnt = 2
                         ElseIf CondTable(i).condName2 >= 4 And HantenCnt = 1 Then
@@ -1928,10 +1928,10 @@ Line3000:
                         End If
                         If (CondTable(i).condName3 = 0 Or CondTable(i).condValue3 = 0) Then 'いらない
                             flg6 = True
-                        ElseIf (CondTable(i).condName3 <> 4 And CondTable(i).condName3 <> 5 And CondTable(i).condValue3 > 0) Then
+                        ElseIf (CondTable(i).condName3 <> 板比率 And CondTable(i).condName3 <> 総板比 And CondTable(i).condValue3 > 0) Then
                             flg6 = value(CondTable(i).condName3) >= CondTable(i).condValue3
                             HantenCnt = 1
-                        ElseIf (CondTable(i).condName3 <> 4 And CondTable(i).condName3 <> 5 And CondTable(i).condValue3 < 0) Then
+                        ElseIf (CondTable(i).condName3 <> 板比率 And CondTable(i).condName3 <> 総板比 And CondTable(i).condValue3 < 0) Then
                             flg6 = value(CondTable(i).condName3) <= CondTable(i).condValue3
                             HantenCnt = 2
                         ElseIf CondTable(i).condName3 >= 4 And HantenCnt = 1 Then
