@@ -4,7 +4,7 @@ Partial Public Class FormMain
     Inherits System.Windows.Forms.Form
 
 #Region "宣言"
-    Dim k As Integer
+    Dim SortMarkTime As Integer
 
     Public ContextSelected As String
     Public ImpCode As Integer
@@ -338,11 +338,11 @@ Partial Public Class FormMain
         If e.Column = 4 Or e.Column = 13 Then
             Exit Sub
         End If
-        ' After a column-1 click sets k to time, later clicks are ignored until time changes,
-        ' except when time is 0 or 2.
-        If k = time And time <> 0 And time <> 2 Then Exit Sub
+        ' After a column-1 click sets SortMarkTime to time, later clicks are ignored until time
+        ' changes, except when time is 0 or 2.
+        If SortMarkTime = time And time <> 0 And time <> 2 Then Exit Sub
         If e.Column = 1 Then
-            k = time
+            SortMarkTime = time
             If SortMark Then
                 SortMark = False
             Else
