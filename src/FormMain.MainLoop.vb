@@ -340,11 +340,12 @@ Partial Public Class FormMain
         ''' the timers share the arrays without locking.
         ''' </summary>
         Public Sub StartAdvice()
-        Dim r As DdeClient = Nothing
         Dim i As Integer
         Dim s As String
 
         For i = 1 To nStockMax
+            ' Made anew for each topic, so a failure before the client exists disposes nothing.
+            Dim r As DdeClient = Nothing
             Try
                 ' Keeps the form responsive while hundreds of conversations connect.
                 Application.DoEvents()
@@ -396,7 +397,7 @@ Partial Public Class FormMain
             Catch ex As Exception
                 ' Only the client being set up when the error occurred is disposed. Earlier ones
                 ' stay in list, and the next topics are still connected.
-                r.Dispose()
+                r?.Dispose()
                 SystemLogOut(ex.Message + " in StartAdvice " + s)
             End Try
         Next
