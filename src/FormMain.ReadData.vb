@@ -39,9 +39,8 @@ Partial Public Class FormMain
         Dim code As Integer
         ' The next free slot starts after the stocks held, so later calls append after earlier
         ' entries and after stocks registered since.
-        Dim stock As Integer
+        Dim stock As Integer = nStockMax + 1
         Dim i As Integer
-        stock = nStockMax + 1
         Dim hFile As Integer = FreeFile()
 
         FileOpen(hFile, FileName, OpenMode.Input)
