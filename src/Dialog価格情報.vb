@@ -1,5 +1,13 @@
 Public Class Dialog価格情報
 
+    Private Sub Dialog価格情報_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' A user close is turned into Hide, so the instance keeps the items FormMain_Load made visible.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
+    End Sub
+
     Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         Dim stock As Integer = FormMain.code2stock(TextBox1.Text)

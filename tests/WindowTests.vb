@@ -44,6 +44,14 @@ Public Class WindowTests
                               End Sub)
         Assert.Equal("トヨタ自動車", name)
         Assert.Equal({"指定銘柄はありません。"}, messages)
+        ' The quick order item that FormMain_Load makes visible is still offered after a user's close.
+        Dim offered = Ui.Read(Function()
+                                  Ui.Forms.Dialog価格情報.クイック注文ToolStripMenuItem.Visible = True
+                                  Ui.Forms.Dialog価格情報.Close()
+                                  main.銘柄情報ToolStripMenuItem.PerformClick()
+                                  Return Ui.Forms.Dialog価格情報.ContextMenuStrip.Items(0).Available
+                              End Function)
+        Assert.True(offered)
     End Sub
 
     <Fact>
