@@ -35,11 +35,10 @@ Public Class Dialogポップアップ
         Dim str As String = ""
         ' Column 2 of the selected row holds the code, saved in ContextSelected for the context
         ' menu; the actions by position are only for ATLAS-P products.
-        If 0 < ListView3.SelectedItems.Count Then
-            str = ListView3.SelectedItems(0).SubItems(2).Text
-            FormMain.ContextSelected = str
-        End If
-        If InStr(FormMain.Product, "ATLAS-P") <> 0 And 0 < ListView3.SelectedItems.Count Then
+        If ListView3.SelectedItems.Count = 0 Then Exit Sub
+        str = ListView3.SelectedItems(0).SubItems(2).Text
+        FormMain.ContextSelected = str
+        If InStr(FormMain.Product, "ATLAS-P") <> 0 Then
             Dim str2 As String = ListView3.PointToClient(Cursor.Position).X.ToString()
             ' Client X ranges select the action by column: 68–116 opens the chart, 210–280 market
             ' info, 282–338 the order board; 281 and other positions do nothing.
